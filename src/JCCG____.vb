@@ -109,6 +109,7 @@ Public Class JCCG自動集計
         If leng <> 0 Then
             answer = Mid(valueAnswer, 1, 1)
             VC1 = Mid(valueAnswer, 2, 1)
+            value0 = Mid(valueAnswer, 3, 1)
         End If
         ' A display character of "1" (TextBox1 "-1") switches to frequency display. The blank mark
         ' is padded to three characters to line up with " 14".
@@ -116,7 +117,6 @@ Public Class JCCG自動集計
             settingcfg = 1
             answer = " - "
         End If
-        value0 = Mid(valueAnswer, 3, 1)
         ' A second QSL mark is read only when valueAnswer is exactly 4 characters long, for
         ' example "-**#". At any other length value3 stays "e".
         If Len(valueAnswer) = 4 Then
@@ -236,7 +236,6 @@ Public Class JCCG自動集計
                                 ' row. A flush writes whatever it holds at that moment.
                                 trqso = stptrqso
                                 'count出力する
-                                If addcount > 0 Then
                                     ListBox1.Items.Add(trqso)
                                     stSave.WriteLine(trqso)
                                     counthyouji = counthyouji + 1
@@ -264,7 +263,6 @@ Public Class JCCG自動集計
                                         stSave.WriteLine("        1.9  3.5   7   10   14   18   21   24   28   50   145  435  SAT")
                                         counthyouji = 0
                                     End If
-                                End If
                             End If
                             ' The band is cut at the decimal point, for example 14.074 becomes
                             ' "14", 1.9 becomes "1" and 3.5 becomes "3". The Case labels below
@@ -340,7 +338,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "7"
-                                        If q7 = " 7 " Then
+                                        If Trim(q7) = "7" Then
                                         ElseIf qsl = VC1 Then
                                             Q7 = " 7 "
                                         ElseIf qsl = "W" Then
@@ -350,7 +348,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "10"
-                                        If q10 = " 10" Then
+                                        If Trim(q10) = "10" Then
                                         ElseIf qsl = VC1 Then
                                             Q10 = " 10"
                                         ElseIf qsl = "W" Then
@@ -360,7 +358,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "14"
-                                        If q14 = " 14" Then
+                                        If Trim(q14) = "14" Then
                                         ElseIf qsl = VC1 Then
                                             Q14 = " 14"
                                         ElseIf qsl = "W" Then
@@ -370,7 +368,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "18"
-                                        If q18 = " 18" Then
+                                        If Trim(q18) = "18" Then
                                         ElseIf qsl = VC1 Then
                                             Q18 = " 18"
                                         ElseIf qsl = "W" Then
@@ -380,7 +378,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "21"
-                                        If q21 = " 21" Then
+                                        If Trim(q21) = "21" Then
                                         ElseIf qsl = VC1 Then
                                             Q21 = " 21"
                                         ElseIf qsl = "W" Then
@@ -390,7 +388,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "24"
-                                        If q24 = " 24" Then
+                                        If Trim(q24) = "24" Then
                                         ElseIf qsl = VC1 Then
                                             Q24 = " 24"
                                         ElseIf qsl = "W" Then
@@ -400,7 +398,7 @@ Public Class JCCG自動集計
                                             End If
                                         End If
                                     Case "28"
-                                        If Q28 = " 28" Then
+                                        If Trim(Q28) = "28" Then
                                         ElseIf qsl = VC1 Then
                                             Q28 = " 28"
                                         ElseIf qsl = "W" Then
@@ -411,7 +409,7 @@ Public Class JCCG自動集計
                                         End If
 
                                     Case "50"
-                                        If Q50 = " 50" Then
+                                        If Trim(Q50) = "50" Then
                                         ElseIf qsl = VC1 Then
                                             Q50 = " 50"
                                         ElseIf qsl = "W" Then
@@ -588,7 +586,7 @@ Public Class JCCG自動集計
                             ' error. Smartphone example: "1001  :,1.9,3.5w,,,...,address".
                             trqso = JCCGkan & ":" & currntDirctory & q1 & RWQstep & q3 & RWQstep & q7 & RWQstep & q10 & RWQstep & q14 & RWQstep & q18 & RWQstep & q21 & RWQstep & q24 & RWQstep & q28 & RWQstep & q50 & RWQstep & q145 & RWQstep & q435 & RWQstep & qsat & currntDirctory & adress
                             ' The row is only stored here. It reaches the list and the file when a
-                            ' different code arrives.
+                            ' different code arrives or the read ends.
                             stptrqso = trqso
                             stackjccg = jccg
 
@@ -604,6 +602,11 @@ Public Class JCCG自動集計
                 End If
                 addcount = addcount + 1
             Loop
+            ' The last code's row is still pending, unless the line that stopped the read built its own.
+            If Mid(jccg, 1, 1) < "5" Or stackjccg <> jccg Then
+                ListBox1.Items.Add(stptrqso)
+                stSave.WriteLine(stptrqso)
+            End If
             sw2.Close()
             stSave.Close()
             ' addcount counts the lines read, skipped ones included.
