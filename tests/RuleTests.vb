@@ -2,8 +2,8 @@
 Public Class RuleTests
     Inherits Harness
 
-    Private Shared Function Row(code As String, cells As String, Optional address As String = "Tokyo") As String
-        Return code & "  :  " & String.Join("    ", cells.Select(Function(c) CStr(c))) & "  " & address
+    Private Shared Function Row(code As String, cells As String) As String
+        Return code & "  :  " & String.Join("    ", cells.Select(Function(c) CStr(c))) & "  Tokyo"
     End Function
 
     <Fact>
