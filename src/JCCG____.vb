@@ -132,6 +132,7 @@ Public Class JCCG自動集計
             sw1 = New StreamReader(pathset, System.Text.Encoding.Default)
 
             VJCCG = sw1.ReadLine()
+            sw1.Close()
             JCCGary = VJCCG.Split(spARY)
             answer = JCCGary(0)
             VC1 = JCCGary(1)
