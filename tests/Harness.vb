@@ -31,7 +31,7 @@ Public Class Harness
     ' Stands in for the two file dialogs, then runs LoadData; returns the lines of the written file.
     Friend Function Run(log As String, Optional smartphone As Boolean = False) As String()
         Dim input = Path.GetTempFileName(), output = Path.GetTempFileName()
-        File.WriteAllText(input, log.Replace("|", vbLf))
+        File.WriteAllText(input, log)
         SetField("path", input)
         SetField("pathsave", output)
         If smartphone Then SetField("Smaphflag", CByte(1))
@@ -42,7 +42,7 @@ Public Class Harness
     End Function
 
     Friend Shared Function Line(band As String, code As String, qsl As String, Optional address As String = "Tokyo") As String
-        Return "JA1AAA,20/01/01,12:00J,59,59," & band & ",SSB," & code & ",," & qsl & ",Taro," & address & ",,|"
+        Return "JA1AAA,20/01/01,12:00J,59,59," & band & ",SSB," & code & ",," & qsl & ",Taro," & address & ",," & vbLf
     End Function
 
     Friend Sub Decide(marks As String, qslMarks As String)
