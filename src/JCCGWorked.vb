@@ -72,7 +72,7 @@ Public Class JCCG自動集計
         Dim settingcfg As Byte = 0
         Dim value0 As String = "*"
         Dim value3 As String = "e"
-        Dim rqso, currntDirctory, VJCCG, RWQstep As String
+        Dim rqso, edgeSep, VJCCG, cellSep As String
         Dim JCCGary(), trqso As String
         Dim sw1, sw2 As StreamReader
         Dim stSave As StreamWriter
@@ -81,8 +81,8 @@ Public Class JCCG自動集計
         Dim leng As Integer
         Dim VC1, answer As String
 
-        currntDirctory = Space(2)
-        RWQstep = Space(4)
+        edgeSep = Space(2)
+        cellSep = Space(4)
 
         '一覧表　1.9  3.5   7   10   14   18   21   24   28   50   110 電波　SAT　複数行あります。
         rqso = Q1 & Q3 & Q7 & Q10 & Q14 & Q18 & Q21 & Q24 & Q28 & Q50 & Q145 & Q435 & QSAT
@@ -304,11 +304,11 @@ Public Class JCCG自動集計
                             ' stay at their two- and four-space starting widths.
                             If settingcfg = 1 Then
                                 If Smaphflag = 1 Then
-                                    currntDirctory = ","
-                                    RWQstep = ","
+                                    edgeSep = ","
+                                    cellSep = ","
                                 ElseIf Smaphflag = 0 Then
-                                    currntDirctory = Space(0)
-                                    RWQstep = Space(2)
+                                    edgeSep = Space(0)
+                                    cellSep = Space(2)
                                 End If
 
 
@@ -585,7 +585,7 @@ Public Class JCCG自動集計
                             ' The code is padded to six characters with spaces. A code longer than
                             ' six makes the padding count negative, and Space then raises an
                             ' error. Smartphone example: "1001  :,1.9,3.5w,,,...,address".
-                            trqso = JCCGkan & ":" & currntDirctory & q1 & RWQstep & q3 & RWQstep & q7 & RWQstep & q10 & RWQstep & q14 & RWQstep & q18 & RWQstep & q21 & RWQstep & q24 & RWQstep & q28 & RWQstep & q50 & RWQstep & q145 & RWQstep & q435 & RWQstep & qsat & currntDirctory & adress
+                            trqso = JCCGkan & ":" & edgeSep & q1 & cellSep & q3 & cellSep & q7 & cellSep & q10 & cellSep & q14 & cellSep & q18 & cellSep & q21 & cellSep & q24 & cellSep & q28 & cellSep & q50 & cellSep & q145 & cellSep & q435 & cellSep & qsat & edgeSep & adress
                             ' The row is only stored here. It reaches the list and the file when a
                             ' different code arrives or the read ends.
                             stptrqso = trqso
