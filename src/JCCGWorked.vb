@@ -72,12 +72,12 @@ Public Class JCCG自動集計
         Dim settingcfg As Byte = 0
         Dim value0 As String = "*"
         Dim value3 As String = "e"
-        Dim rqso, edgeSep, VJCCG, cellSep As String
+        Dim rqso, edgeSep, cfgLine, cellSep As String
         Dim JCCGary(), trqso As String
-        Dim sw1, sw2 As StreamReader
+        Dim cfgReader, logReader As StreamReader
         Dim stSave As StreamWriter
         Dim BA1 As String = "W"
-        Dim junkcfg, horecfg As Boolean
+        Dim logExists, cfgExists As Boolean
         Dim leng As Integer
         Dim VC1, answer As String
 
@@ -127,13 +127,13 @@ Public Class JCCG自動集計
 
         ' If D:\cfgjccg.csv exists, its first line overrides all four settings. It must have at
         ' least four comma-separated fields, and its blank mark is used without padding.
-        horecfg = My.Computer.FileSystem.FileExists(pathset)
-        If horecfg = True Then
-            sw1 = New StreamReader(pathset, System.Text.Encoding.Default)
+        cfgExists = My.Computer.FileSystem.FileExists(pathset)
+        If cfgExists = True Then
+            cfgReader = New StreamReader(pathset, System.Text.Encoding.Default)
 
-            VJCCG = sw1.ReadLine()
-            sw1.Close()
-            JCCGary = VJCCG.Split(spARY)
+            cfgLine = cfgReader.ReadLine()
+            cfgReader.Close()
+            JCCGary = cfgLine.Split(spARY)
             answer = JCCGary(0)
             VC1 = JCCGary(1)
             value0 = JCCGary(2)
@@ -177,13 +177,13 @@ Public Class JCCG自動集計
         End If
 
         'FileRead処理
-        junkcfg = My.Computer.FileSystem.FileExists(path)
-        If junkcfg = True Then
-            sw2 = New StreamReader(path, System.Text.Encoding.Default)
+        logExists = My.Computer.FileSystem.FileExists(path)
+        If logExists = True Then
+            logReader = New StreamReader(path, System.Text.Encoding.Default)
 
-            Do While sw2.Peek() >= 0
+            Do While logReader.Peek() >= 0
                 'FileRead処理
-                trqso = sw2.ReadLine()
+                trqso = logReader.ReadLine()
                 ' Fields are split on every comma, quoted or not, so a comma inside a field shifts
                 ' the later indices. Used fields: 5 band, 7 code, 9 QSL, 11 address.
                 JCCGary = trqso.Split(spARY)
@@ -608,7 +608,7 @@ Public Class JCCG自動集計
                 ListBox1.Items.Add(stptrqso)
                 stSave.WriteLine(stptrqso)
             End If
-            sw2.Close()
+            logReader.Close()
             stSave.Close()
             ' addcount counts the lines read, skipped ones included.
             MessageBox.Show(addcount, "入力件数")
