@@ -70,13 +70,13 @@ Public Class JCCG自動集計
         Dim counthyouji As Integer = 0
         Dim addcount As Integer = 0
         Dim settingcfg As Byte = 0
-        Dim value0 As String = "*"
-        Dim value3 As String = "e"
+        Dim qslMark1 As String = "*"
+        Dim qslMark2 As String = "e"
         Dim rqso, edgeSep, cfgLine, cellSep As String
         Dim JCCGary(), trqso As String
         Dim cfgReader, logReader As StreamReader
         Dim stSave As StreamWriter
-        Dim BA1 As String = "W"
+        Dim workedMark As String = "W"
         Dim logExists, cfgExists As Boolean
         Dim leng As Integer
         Dim VC1, answer As String
@@ -109,7 +109,7 @@ Public Class JCCG自動集計
         If leng <> 0 Then
             answer = Mid(valueAnswer, 1, 1)
             VC1 = Mid(valueAnswer, 2, 1)
-            value0 = Mid(valueAnswer, 3, 1)
+            qslMark1 = Mid(valueAnswer, 3, 1)
         End If
         ' A display character of "1" (TextBox1 "-1") switches to frequency display. The blank mark
         ' is padded to three characters to line up with " 14".
@@ -118,9 +118,9 @@ Public Class JCCG自動集計
             answer = " - "
         End If
         ' A second QSL mark is read only when valueAnswer is exactly 4 characters long, for
-        ' example "-**#". At any other length value3 stays "e".
+        ' example "-**#". At any other length qslMark2 stays "e".
         If Len(valueAnswer) = 4 Then
-            value3 = Mid(valueAnswer, 4, 1)
+            qslMark2 = Mid(valueAnswer, 4, 1)
 
         End If
 
@@ -136,8 +136,8 @@ Public Class JCCG自動集計
             JCCGary = cfgLine.Split(spARY)
             answer = JCCGary(0)
             VC1 = JCCGary(1)
-            value0 = JCCGary(2)
-            value3 = JCCGary(3)
+            qslMark1 = JCCGary(2)
+            qslMark2 = JCCGary(3)
             If JCCGary(1) = "1" Then
                 settingcfg = 1
             End If
@@ -214,7 +214,7 @@ Public Class JCCG自動集計
                                 qsl = Mid(qsl, 3, 1)
                             Else
                                 If (Len(qsl) = 2) Or (Len(qsl) = 1) Then
-                                    qsl = BA1
+                                    qsl = workedMark
                                 End If
                             End If
                         End If
@@ -224,7 +224,7 @@ Public Class JCCG自動集計
                         Else
                             ' Either configured QSL mark is turned into VC1, so from here on
                             ' "confirmed" simply means qsl = VC1.
-                            If qsl = value0 Or qsl = value3 Then
+                            If qsl = qslMark1 Or qsl = qslMark2 Then
                                 qsl = VC1
                             End If
                             ' The input must be sorted by area code. A row is written only when
