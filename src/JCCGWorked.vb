@@ -72,7 +72,7 @@ Public Class JCCG自動集計
         Dim settingcfg As Byte = 0
         Dim qslMark1 As String = "*"
         Dim qslMark2 As String = "e"
-        Dim rqso, edgeSep, cfgLine, cellSep As String
+        Dim edgeSep, cfgLine, cellSep As String
         Dim JCCGary(), trqso As String
         Dim cfgReader, logReader As StreamReader
         Dim stSave As StreamWriter
@@ -85,7 +85,6 @@ Public Class JCCG自動集計
         cellSep = Space(4)
 
         '一覧表　1.9  3.5   7   10   14   18   21   24   28   50   110 電波　SAT　複数行あります。
-        rqso = Q1 & Q3 & Q7 & Q10 & Q14 & Q18 & Q21 & Q24 & Q28 & Q50 & Q145 & Q435 & QSAT
         '    デフォルト値(*)を設定する
         If Smaphflag = 1 Then
             ' The smartphone header carries the run date and time. Its commas place the stamp past
