@@ -684,10 +684,6 @@ Public Class JCCG自動集計
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        ' These locals hide the class fields of the same names. Only valueAnswer carries the
-        ' result to LoadData.
-        Dim value1 As String = "-*"
-        Dim value2 As String = "*"
         value1 = TextBox1.Text
         If value1 = "" Then
             value1 = "-*"
